@@ -24,8 +24,9 @@ Partial Public Class DumpCapUI
     ''' </summary>
     Public DCFileVar, DCPathVar, IntVar, PromVar, NGVar, PktSizeVar, BuffVar, FileVar, RBuffFileVar, RBuffSizeVar, RBuffTimeVar, StopCapVar1, StopCapVar2, StopCapVar3, StopCapVar4, FilterVar, CapCom, AppDataVar As String
 
-    Private Sub DumpCapUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub DumpCapUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
+        AppDataVar = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
         SchedDate.Value = Date.Now
         SchedTime.Value = Date.Now
 
