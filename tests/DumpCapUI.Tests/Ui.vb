@@ -67,6 +67,23 @@ Friend Module Ui
         Return form
     End Function
 
+    ''' <summary>Clicks the control as a person does: its OnClick, which also toggles a check box or radio button.</summary>
+    Public Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A new file that the cmd stand-in appends what its console shows to.</summary>
+    Public Function ConsoleLog() As String
+        Dim log = Path.Combine(Temp, Guid.NewGuid().ToString() & ".log")
+        Environment.SetEnvironmentVariable("CMD_LOG", log)
+        Return log
+    End Function
+
+    ''' <summary>What the file holds so far; nothing where it is not there.</summary>
+    Public Function Text(file As String) As String
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file), "")
+    End Function
+
     ''' <summary>Waits up to the given seconds for the condition, away from the UI thread.</summary>
     Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20) As Boolean
         Dim deadline = Date.Now.AddSeconds(seconds)
