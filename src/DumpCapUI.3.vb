@@ -182,13 +182,13 @@ Partial Public Class DumpCapUI
             Dim promopt As MsgBoxResult
             ' Chr(92) & Chr(34) writes \" around the executable path so the path keeps its quotes
             ' inside the /TR value; the dialog text must match the schtasks part of Arguments.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Onceaskreply, Approval, Title)
             ' /K keeps the console open after schtasks runs, so its result stays visible; only
             ' this cmd prefix differs from the text shown in the dialog.
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             ' The task is created only on Yes; No leaves nothing run.
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
@@ -200,11 +200,11 @@ Partial Public Class DumpCapUI
             Dim promopt As MsgBoxResult
             ' The filter goes last, after the output file, wrapped in \" like the executable path
             ' so it stays one argument inside /TR.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Onceaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -220,11 +220,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim promopt As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -233,11 +233,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim promopt As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -302,11 +302,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim promopt As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -319,11 +319,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim promopt As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -403,6 +403,38 @@ Partial Public Class DumpCapUI
         MonthlyDays.Enabled = True
         MonthlyWeek.Enabled = False
         MonthlyDay.Enabled = False
+
+    End Sub
+
+    Private Sub TabControl2_Selected(sender As Object, e As TabControlEventArgs) Handles TabControl2.Selected
+
+        ' A page tab clicked directly checks its radio button, so Create builds the schedule on screen.
+        OnceRadio.Checked = TabControl2.SelectedTab Is TabPage3
+        DailyRadio.Checked = TabControl2.SelectedTab Is TabPage4
+        WeekRadio.Checked = TabControl2.SelectedTab Is TabPage5
+        MonthRadio.Checked = TabControl2.SelectedTab Is TabPage6
+
+    End Sub
+
+    Private Sub OnRadio_CheckedChanged(sender As Object, e As EventArgs) Handles OnRadio.Click
+
+        MonthlyDays.Enabled = False
+        MonthlyWeek.Enabled = True
+        MonthlyDay.Enabled = True
+
+    End Sub
+
+    Private Sub MonthlyDay_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyDay.SelectedIndexChanged
+
+        For k = 0 To MonthlyDay.Items.Count - 1
+
+            If MonthlyDay.CheckedItems.Contains("<check all>") Then
+
+                MonthlyDay.SetItemChecked(k, True)
+
+            End If
+
+        Next
 
     End Sub
 
