@@ -326,9 +326,21 @@ Partial Public Class DumpCapUI
 
     End Sub
 
-    Private Sub PktSizeChk_CheckedChanged(sender As Object, e As System.EventArgs) Handles PktSizeChk.CheckedChanged
+    Private Sub OptionChk_CheckedChanged(sender As Object, e As System.EventArgs) Handles PktSizeChk.CheckedChanged, RBuffFileChk.CheckedChanged, RBuffSizeChk.CheckedChanged, RBuffTimeChk.CheckedChanged, StopCapChk1.CheckedChanged, StopCapChk2.CheckedChanged, StopCapChk3.CheckedChanged, StopCapChk4.CheckedChanged
 
+        ' Each option's fields are usable only while its box is checked.
         PktSizeBx.Enabled = PktSizeChk.Checked
+        RBuffFileBx.Enabled = RBuffFileChk.Checked
+        RBuffSizeBx.Enabled = RBuffSizeChk.Checked
+        RBuffSizeBx2.Enabled = RBuffSizeChk.Checked
+        RBuffTimeBx.Enabled = RBuffTimeChk.Checked
+        RBuffTimeBx2.Enabled = RBuffTimeChk.Checked
+        StopCapBx1.Enabled = StopCapChk1.Checked
+        StopCapBx2.Enabled = StopCapChk2.Checked
+        StopCapBx3.Enabled = StopCapChk3.Checked
+        StopCapSizeBx.Enabled = StopCapChk3.Checked
+        StopCapBx4.Enabled = StopCapChk4.Checked
+        StopCapTimeBx.Enabled = StopCapChk4.Checked
 
     End Sub
 
@@ -337,52 +349,6 @@ Partial Public Class DumpCapUI
         RBuffSizeChk.Enabled = MFileChk.Checked
         RBuffTimeChk.Enabled = MFileChk.Checked
         RBuffFileChk.Enabled = MFileChk.Checked
-
-    End Sub
-
-    Private Sub RBuffFileChk_CheckedChanged(sender As Object, e As System.EventArgs) Handles RBuffFileChk.CheckedChanged
-
-        RBuffFileBx.Enabled = RBuffFileChk.Checked
-
-    End Sub
-
-    Private Sub RBuffSizeChk_CheckedChanged(sender As Object, e As System.EventArgs) Handles RBuffSizeChk.CheckedChanged
-
-        RBuffSizeBx.Enabled = RBuffSizeChk.Checked
-        RBuffSizeBx2.Enabled = RBuffSizeChk.Checked
-
-    End Sub
-
-    Private Sub RBuffTimeChk_CheckedChanged(sender As Object, e As System.EventArgs) Handles RBuffTimeChk.CheckedChanged
-
-        RBuffTimeBx.Enabled = RBuffTimeChk.Checked
-        RBuffTimeBx2.Enabled = RBuffTimeChk.Checked
-
-    End Sub
-
-    Private Sub StopCapChk1_CheckedChanged(sender As Object, e As System.EventArgs) Handles StopCapChk1.CheckedChanged
-
-        StopCapBx1.Enabled = StopCapChk1.Checked
-
-    End Sub
-
-    Private Sub StopCapChk2_CheckedChanged(sender As Object, e As System.EventArgs) Handles StopCapChk2.CheckedChanged
-
-        StopCapBx2.Enabled = StopCapChk2.Checked
-
-    End Sub
-
-    Private Sub StopCapChk3_CheckedChanged(sender As Object, e As System.EventArgs) Handles StopCapChk3.CheckedChanged
-
-        StopCapBx3.Enabled = StopCapChk3.Checked
-        StopCapSizeBx.Enabled = StopCapChk3.Checked
-
-    End Sub
-
-    Private Sub StopCapChk4_CheckedChanged(sender As Object, e As System.EventArgs) Handles StopCapChk4.CheckedChanged
-
-        StopCapBx4.Enabled = StopCapChk4.Checked
-        StopCapTimeBx.Enabled = StopCapChk4.Checked
 
     End Sub
 

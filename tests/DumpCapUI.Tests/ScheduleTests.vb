@@ -28,6 +28,18 @@ Public Class ScheduleTests
         Return form
     End Function
 
+    ''' <summary>Creates the one-time task cap-NAME through the window, answering Yes, and waits for it.</summary>
+    Private Sub Create(name As String)
+        Ui.Run(Sub()
+                   Using form = Window()
+                       form.TaskBx.Text = name
+                       Ui.Answers.Enqueue("Yes")
+                       form.CreateTaskBtn.PerformClick()
+                   End Using
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Task("cap-" & name) IsNot Nothing))
+    End Sub
+
     <Fact>
     Public Sub CreateStoresTheScheduleOnScreen()
         For Each onlyUdp In {"", "udp"}
@@ -98,14 +110,7 @@ Public Class ScheduleTests
 
     <Fact>
     Public Sub QueryListsTheCreatedTasks()
-        Ui.Run(Sub()
-                   Using form = Window()
-                       form.TaskBx.Text = "listed"
-                       Ui.Answers.Enqueue("Yes")
-                       form.CreateTaskBtn.PerformClick()
-                   End Using
-               End Sub)
-        Assert.True(Ui.WaitFor(Function() Task("cap-listed") IsNot Nothing))
+        Create("listed")
         Dim log = Ui.ConsoleLog()
         Ui.Run(Sub()
                    Using form = Window()
@@ -118,14 +123,7 @@ Public Class ScheduleTests
 
     <Fact>
     Public Sub DeleteRemovesTheTaskOnlyWhenConfirmed()
-        Ui.Run(Sub()
-                   Using form = Window()
-                       form.TaskBx.Text = "gone"
-                       Ui.Answers.Enqueue("Yes")
-                       form.CreateTaskBtn.PerformClick()
-                   End Using
-               End Sub)
-        Assert.True(Ui.WaitFor(Function() Task("cap-gone") IsNot Nothing))
+        Create("gone")
         Ui.Run(Sub()
                    Using form = Window()
                        form.TaskBx.Text = ""
