@@ -330,15 +330,16 @@ Partial Public Class DumpCapUI
 
     End Sub
 
-    Private Sub MonthlyMonth_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyMonth.SelectedIndexChanged
+    Private Sub MonthlyMonth_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyMonth.SelectedIndexChanged, MonthlyDay.SelectedIndexChanged
 
+        Dim List As CheckedListBox = sender
         ' While "<check all>" is checked, every item is checked; clearing it does not clear the
         ' others.
-        For k = 0 To MonthlyMonth.Items.Count - 1
+        For k = 0 To List.Items.Count - 1
 
-            If MonthlyMonth.CheckedItems.Contains("<check all>") Then
+            If List.CheckedItems.Contains("<check all>") Then
 
-                MonthlyMonth.SetItemChecked(k, True)
+                List.SetItemChecked(k, True)
 
             End If
 
@@ -421,20 +422,6 @@ Partial Public Class DumpCapUI
         MonthlyDays.Enabled = False
         MonthlyWeek.Enabled = True
         MonthlyDay.Enabled = True
-
-    End Sub
-
-    Private Sub MonthlyDay_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyDay.SelectedIndexChanged
-
-        For k = 0 To MonthlyDay.Items.Count - 1
-
-            If MonthlyDay.CheckedItems.Contains("<check all>") Then
-
-                MonthlyDay.SetItemChecked(k, True)
-
-            End If
-
-        Next
 
     End Sub
 
