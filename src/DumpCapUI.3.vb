@@ -57,7 +57,9 @@ Partial Public Class DumpCapUI
             MsgBox("Click browse on capture tab to select capture file.", MsgBoxStyle.Exclamation)
             Exit Sub
         Else : 
-            FileVar = " -w '" & DirPath.Text & "'"
+            ' Within the quoted /TR value the path takes \" like the executable path, so the task
+            ' gets it as one argument even with spaces.
+            FileVar = " -w " & Chr(92) & Chr(34) & DirPath.Text & Chr(92) & Chr(34)
         End If
 
 
@@ -162,12 +164,14 @@ Partial Public Class DumpCapUI
         End If
 
         Dim TimeV As String
+        Dim DateOrder As String
         Dim StartV As String
         Dim UserParams As ProcessStartInfo
 
-        ' A fixed en-US culture keeps the date month first with a four-digit year, whatever the
-        ' user's locale.
-        TimeV = SchedDate.Value.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US"))
+        ' schtasks reads /SD in the order of the user's short date (month, day or year first),
+        ' always with "/" and a four-digit year, which the en-US culture writes.
+        DateOrder = CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.ToLower
+        TimeV = SchedDate.Value.ToString(If(DateOrder.StartsWith("d"), "dd/MM/yyyy", If(DateOrder.StartsWith("y"), "yyyy/MM/dd", "MM/dd/yyyy")), CultureInfo.GetCultureInfo("en-US"))
         ' HH gives a 24-hour clock, so 3 PM becomes 15:00:00.
         StartV = SchedTime.Value.ToString("HH:mm:ss", CultureInfo.GetCultureInfo("en-US"))
         UserParams = New ProcessStartInfo
@@ -186,9 +190,11 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Onceaskreply, Approval, Title)
-            ' /K keeps the console open after schtasks runs, so its result stays visible; only
-            ' this cmd prefix differs from the text shown in the dialog.
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            ' /K keeps the console open after schtasks runs, so its result stays visible. cmd
+            ' counts every quote, \" too: the ^ before the /TR value's first quote keeps that one
+            ' from counting, so the paths and the filter lie inside cmd's quotes, where & | < >
+            ' stay text. cmd drops the ^; it and this cmd prefix alone differ from the dialog text.
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             ' The task is created only on Yes; No leaves nothing run.
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
@@ -204,7 +210,7 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Onceaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -224,7 +230,7 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -237,7 +243,7 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -306,7 +312,7 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -323,7 +329,7 @@ Partial Public Class DumpCapUI
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If promopt = vbYes Then : Process.Start(UserParams)
             End If
         End If

@@ -109,10 +109,10 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set max packet size value (Line 5)
-            If (CDbl(buffer(4)) < Integer.Parse(65536)) Then
-                ' The bound is 65536, so the largest packet size accepted is 65535. The same text
-                ' is read with CDbl for the check and CDec for the value, both in the current
-                ' culture, as when the value was written.
+            If (IsNumeric(buffer(4)) AndAlso CDbl(buffer(4)) >= PktSizeBx.Minimum AndAlso CDbl(buffer(4)) <= PktSizeBx.Maximum) Then
+                ' Only a number within the box's own range, 0 to 65535, is accepted; other text
+                ' gets the message. The same text is read with CDbl for the check and CDec for
+                ' the value, both in the current culture, as when the value was written.
                 PktSizeBx.Value = CDec(buffer(4))
             Else
                 MsgBox(message, style)
@@ -120,10 +120,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set buffer size (Line 6)
-            If (CDbl(buffer(5)) < 2147483647) Then
-                ' 2147483647 is Integer.MaxValue. Values equal to or above it are rejected, so the
-                ' largest accepted buffer size is 2147483646. The same bound is used for every
-                ' numeric line below.
+            If (IsNumeric(buffer(5)) AndAlso CDbl(buffer(5)) >= BuffBx.Minimum AndAlso CDbl(buffer(5)) <= BuffBx.Maximum) Then
+                ' The buffer size must lie within BuffBx's range, 1 to 100. Every numeric line
+                ' below is checked the same way against its own box's Minimum and Maximum.
                 BuffBx.Value = CDec(buffer(5))
             Else
                 MsgBox(message, style)
@@ -153,7 +152,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer files value (line 9)
-            If (CDbl(buffer(8)) < 2147483647) Then
+            If (IsNumeric(buffer(8)) AndAlso CDbl(buffer(8)) >= RBuffFileBx.Minimum AndAlso CDbl(buffer(8)) <= RBuffFileBx.Maximum) Then
                 RBuffFileBx.Value = CDec(buffer(8))
             Else
                 MsgBox(message, style)
@@ -171,7 +170,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer size value (Line 11)
-            If (CDbl(buffer(10)) < 2147483647) Then
+            If (IsNumeric(buffer(10)) AndAlso CDbl(buffer(10)) >= RBuffSizeBx.Minimum AndAlso CDbl(buffer(10)) <= RBuffSizeBx.Maximum) Then
                 RBuffSizeBx.Value = CDec(buffer(10))
             Else
                 MsgBox(message, style)
@@ -203,7 +202,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer period value (Line 14)
-            If (CDbl(buffer(13)) < 2147483647) Then
+            If (IsNumeric(buffer(13)) AndAlso CDbl(buffer(13)) >= RBuffTimeBx.Minimum AndAlso CDbl(buffer(13)) <= RBuffTimeBx.Maximum) Then
                 RBuffTimeBx.Value = CDec(buffer(13))
             Else
                 MsgBox(message, style)
@@ -237,7 +236,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture packet count value (Line 17)
-            If (CDbl(buffer(16)) < 2147483647) Then
+            If (IsNumeric(buffer(16)) AndAlso CDbl(buffer(16)) >= StopCapBx1.Minimum AndAlso CDbl(buffer(16)) <= StopCapBx1.Maximum) Then
                 StopCapBx1.Value = CDec(buffer(16))
             Else
                 MsgBox(message, style)
@@ -255,7 +254,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture filesize count value (Line 19)
-            If (CDbl(buffer(18)) < 2147483647) Then
+            If (IsNumeric(buffer(18)) AndAlso CDbl(buffer(18)) >= StopCapBx2.Minimum AndAlso CDbl(buffer(18)) <= StopCapBx2.Maximum) Then
                 StopCapBx2.Value = CDec(buffer(18))
             Else
                 MsgBox(message, style)
@@ -273,7 +272,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture time elapsed value (Line 21)
-            If (CDbl(buffer(20)) < 2147483647) Then
+            If (IsNumeric(buffer(20)) AndAlso CDbl(buffer(20)) >= StopCapBx3.Minimum AndAlso CDbl(buffer(20)) <= StopCapBx3.Maximum) Then
                 StopCapBx3.Value = CDec(buffer(20))
             Else
                 MsgBox(message, style)
@@ -306,7 +305,7 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture time elapsed value (Line 24)
-            If (CDbl(buffer(23)) < 2147483647) Then
+            If (IsNumeric(buffer(23)) AndAlso CDbl(buffer(23)) >= StopCapBx4.Minimum AndAlso CDbl(buffer(23)) <= StopCapBx4.Maximum) Then
                 StopCapBx4.Value = CDec(buffer(23))
             Else
                 MsgBox(message, style)

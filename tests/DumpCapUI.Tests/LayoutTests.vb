@@ -51,14 +51,14 @@ Public Class LayoutTests
                    Using form = Ui.Window()
                        Save(form, layout)
                        Dim lines = File.ReadAllLines(layout)
-                       For Each change In {Sub() lines = lines.Take(25).ToArray(), Sub() lines(1) = "yes", Sub() lines(11) = "bytes"}
+                       For Each change In {Sub() lines = lines.Take(25).ToArray(), Sub() lines(1) = "yes", Sub() lines(4) = "many", Sub() lines(10) = "5000", Sub() lines(11) = "bytes"}
                            lines = File.ReadAllLines(layout)
                            change()
                            File.WriteAllLines(bad, lines)
                            Load(form, bad)
                            Assert.StartsWith("Unable to fully load layout!", Ui.Shown.Last())
                        Next
-                       Assert.Equal(3, Ui.Shown.Count)
+                       Assert.Equal(5, Ui.Shown.Count)
                    End Using
                End Sub)
     End Sub

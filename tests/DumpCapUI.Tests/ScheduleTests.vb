@@ -61,7 +61,7 @@ Public Class ScheduleTests
                            form.TaskBx.Text = "weekly" & onlyUdp
                            Ui.Answers.Enqueue("Yes")
                            form.CreateTaskBtn.PerformClick()
-                           Assert.Equal("schtasks /Create /SC Weekly /MO 1 /D ""MON WED "" /SD 12/24/2026 /ST 13:05:09 /TN cap-weekly" & onlyUdp & " /TR ""\""/usr/bin/dumpcap\"" -i lo -w '/tmp/s.pcap'" & run.Replace("""", "\""") & """", Ui.Shown.Last())
+                           Assert.Equal("schtasks /Create /SC Weekly /MO 1 /D ""MON WED "" /SD 12/24/2026 /ST 13:05:09 /TN cap-weekly" & onlyUdp & " /TR ""\""/usr/bin/dumpcap\"" -i lo -w \""/tmp/s.pcap\""" & run.Replace("""", "\""") & """", Ui.Shown.Last())
                        End Using
                    End Sub)
             For Each expected In {"once:ONCE:1:", "daily:DAILY:2:", "weekly:WEEKLY:1:MON, WED"}
@@ -73,9 +73,23 @@ Public Class ScheduleTests
                 Assert.Equal(fields(3), created("Days"))
                 Assert.Equal("12/24/2026", created("Start Date"))
                 Assert.Equal("13:05:09", created("Start Time"))
-                Assert.Equal("""/usr/bin/dumpcap"" -i lo -w '/tmp/s.pcap'" & run, created("Task To Run"))
+                Assert.Equal("""/usr/bin/dumpcap"" -i lo -w ""/tmp/s.pcap""" & run, created("Task To Run"))
             Next
         Next
+    End Sub
+
+    <Fact>
+    Public Sub CreateGivesTheStartDateInTheUsersOrder()
+        Dim culture = Globalization.CultureInfo.CurrentCulture
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Environment.SetEnvironmentVariable("LC_ALL", "en_GB.UTF-8")
+        Try
+            Create("daymonth")
+        Finally
+            Environment.SetEnvironmentVariable("LC_ALL", Nothing)
+            Globalization.CultureInfo.CurrentCulture = culture
+        End Try
+        Assert.Equal("24/12/2026", Task("cap-daymonth")("Start Date"))
     End Sub
 
     <Fact>
