@@ -3,7 +3,7 @@ Public NotInheritable Class AboutBx
     ''' <summary>
     ''' Replaces the designer's placeholder texts with values from the assembly attributes.
     ''' </summary>
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the form.
         Dim applicationTitle As String
         ' An empty Title attribute falls back to the assembly name, so the caption is never just

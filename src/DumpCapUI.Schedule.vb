@@ -364,14 +364,14 @@ Partial Public Class DumpCapUI
     ''' <summary>
     ''' Bound to Click, not CheckedChanged, so the page changes each time the button is clicked.
     ''' </summary>
-    Private Sub Once_CheckedChanged(sender As Object, e As EventArgs) Handles OnceRadio.Click
+    Private Sub OnceRadio_Click(sender As Object, e As EventArgs) Handles OnceRadio.Click
 
         TabControl2.SelectedTab = TabPage3
 
     End Sub
 
     '****** Change page / defaults ******
-    Private Sub DailyRadio_CheckedChanged(sender As Object, e As EventArgs) Handles DailyRadio.Click
+    Private Sub DailyRadio_Click(sender As Object, e As EventArgs) Handles DailyRadio.Click
 
         TabControl2.SelectedTab = TabPage4
         ' Each click resets the interval to 1 and drops any earlier value.
@@ -380,7 +380,7 @@ Partial Public Class DumpCapUI
     End Sub
 
     '******* Change page / defaults ******
-    Private Sub WeekRadio_CheckedChanged(sender As Object, e As EventArgs) Handles WeekRadio.Click
+    Private Sub WeekRadio_Click(sender As Object, e As EventArgs) Handles WeekRadio.Click
 
         TabControl2.SelectedTab = TabPage5
         ' Each click resets the interval and clears all days, so days must be picked again or the
@@ -397,13 +397,13 @@ Partial Public Class DumpCapUI
     End Sub
 
     '****** Change page / defaults *****
-    Private Sub MonthRadio_CheckedChanged(sender As Object, e As EventArgs) Handles MonthRadio.Click
+    Private Sub MonthRadio_Click(sender As Object, e As EventArgs) Handles MonthRadio.Click
 
         TabControl2.SelectedTab = TabPage6
 
     End Sub
 
-    Private Sub DaysRadio_CheckedChanged(sender As Object, e As EventArgs) Handles DaysRadio.Click
+    Private Sub DaysRadio_Click(sender As Object, e As EventArgs) Handles DaysRadio.Click
 
         ' Only the days-of-month list is usable in this mode; the week and day pickers are turned
         ' off.
@@ -423,7 +423,7 @@ Partial Public Class DumpCapUI
 
     End Sub
 
-    Private Sub OnRadio_CheckedChanged(sender As Object, e As EventArgs) Handles OnRadio.Click
+    Private Sub OnRadio_Click(sender As Object, e As EventArgs) Handles OnRadio.Click
 
         MonthlyDays.Enabled = False
         MonthlyWeek.Enabled = True
