@@ -148,9 +148,6 @@ Partial Public Class DumpCapUI
             FilterVar = " -f " & Chr(34) & FilterBx.Text & Chr(34)
         End If
 
-        Dim TaskVar As String
-        TaskVar = FilterBx.Text
-
         'TASKNAME
         If TaskBx.Text = "<Enter Task Name>" Or TaskBx.Text = "" Or TaskBx.Text = "<Enter-Task-Name>" Then
             MsgBox("Please enter a Task Name.", MsgBoxStyle.Exclamation)

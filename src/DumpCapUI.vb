@@ -127,7 +127,7 @@ Partial Public Class DumpCapUI
 
     Private Sub StartBtn_Click(sender As Object, e As System.EventArgs) Handles StartBtn.Click
 
-        Dim Command, InterOrig As String
+        Dim Command As String
 
         IntVar = ""
         If IntBx.Text = "" Then
@@ -260,7 +260,6 @@ Partial Public Class DumpCapUI
             FilterVar = " -f " & Chr(34) & FilterBx.Text & Chr(34)
         End If
 
-        InterOrig = FilterBx.Text
         Dim start As New ProcessStartInfo()
         ' cmd /K keeps the console open. The chained echo, pause and exit show "Capture Stopped"
         ' and wait for a key after dumpcap ends.
