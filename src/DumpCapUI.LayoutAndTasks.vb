@@ -428,10 +428,10 @@ Partial Public Class DumpCapUI
     Private Sub DelTaskBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DelTaskBtn.Click
 
         ' Capture task name and put it in a string
-        Dim tempVar As String = ""
+        Dim taskName As String = ""
         ' The name is used without the "cap-" prefix. The prefix is added both in the schtasks
         ' argument and in the confirmation text.
-        tempVar = TaskBx.Text
+        taskName = TaskBx.Text
 
         ' Initialize the startinfo object
         Dim runschtasks = New ProcessStartInfo
@@ -440,7 +440,7 @@ Partial Public Class DumpCapUI
         runschtasks.FileName = "cmd"
 
         ' Delete the cap task, prevent the window from closing so user can see the command results
-        runschtasks.Arguments = " /K echo off & schtasks /Delete /TN ""cap-" & tempVar & """ /F & echo. & pause & exit"
+        runschtasks.Arguments = " /K echo off & schtasks /Delete /TN ""cap-" & taskName & """ /F & echo. & pause & exit"
 
         ' Prevent accidental task deletion if no text in box
         If TaskBx.Text = "" Or TaskBx.Text = "<Enter Task Name>" Then
@@ -454,7 +454,7 @@ Partial Public Class DumpCapUI
         End If
 
         ' Reject characters that cmd would treat as part of a command
-        If tempVar.IndexOfAny("&|<>^""%".ToCharArray()) >= 0 Then
+        If taskName.IndexOfAny("&|<>^""%".ToCharArray()) >= 0 Then
             ' The name is placed inside double quotes on a cmd command line. A quote would end the
             ' quoting early, and & | < > ^ % are cmd operators, escapes or variable markers.
             ' Spaces are allowed because of the surrounding quotes.
@@ -466,7 +466,7 @@ Partial Public Class DumpCapUI
         Dim style = MsgBoxStyle.YesNo Or MsgBoxStyle.Question
         ' The message shows the full task name, with the "cap-" prefix, so the user confirms the
         ' exact name passed to /TN.
-        Dim message As String = "Delete this task: " & Chr(34) & "cap-" & tempVar & Chr(34)
+        Dim message As String = "Delete this task: " & Chr(34) & "cap-" & taskName & Chr(34)
         Dim title As String = "Are you sure?"
 
         userChoice = MsgBox(message, style, title)

@@ -160,17 +160,17 @@ Partial Public Class DumpCapUI
             TaskBx.Text = TaskBx.Text.Replace(" ", "-")
         End If
 
-        Dim TimeV As String
+        Dim StartDate As String
         Dim DateOrder As String
-        Dim StartV As String
+        Dim StartTime As String
         Dim UserParams As ProcessStartInfo
 
         ' schtasks reads /SD in the order of the user's short date (month, day or year first),
         ' always with "/" and a four-digit year, which the en-US culture writes.
         DateOrder = CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.ToLower
-        TimeV = SchedDate.Value.ToString(If(DateOrder.StartsWith("d"), "dd/MM/yyyy", If(DateOrder.StartsWith("y"), "yyyy/MM/dd", "MM/dd/yyyy")), CultureInfo.GetCultureInfo("en-US"))
+        StartDate = SchedDate.Value.ToString(If(DateOrder.StartsWith("d"), "dd/MM/yyyy", If(DateOrder.StartsWith("y"), "yyyy/MM/dd", "MM/dd/yyyy")), CultureInfo.GetCultureInfo("en-US"))
         ' HH gives a 24-hour clock, so 3 PM becomes 15:00:00.
-        StartV = SchedTime.Value.ToString("HH:mm:ss", CultureInfo.GetCultureInfo("en-US"))
+        StartTime = SchedTime.Value.ToString("HH:mm:ss", CultureInfo.GetCultureInfo("en-US"))
         UserParams = New ProcessStartInfo
 
         'TASK ONCE COMMAND
@@ -180,35 +180,35 @@ Partial Public Class DumpCapUI
             Dim Onceaskreply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
+            Dim Answer As MsgBoxResult
             ' Chr(92) & Chr(34) writes \" around the executable path so the path keeps its quotes
             ' inside the /TR value; the dialog text must match the schtasks part of Arguments.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(Onceaskreply, Approval, Title)
+            Answer = MsgBox(Onceaskreply, Approval, Title)
             ' /K keeps the console open after schtasks runs, so its result stays visible. cmd
             ' counts every quote, \" too: the ^ before the /TR value's first quote keeps that one
             ' from counting, so the paths and the filter lie inside cmd's quotes, where & | < >
             ' stay text. cmd drops the ^; it and this cmd prefix alone differ from the dialog text.
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             ' The task is created only on Yes; No leaves nothing run.
-            If promopt = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
         If OnceRadio.Checked = True And FilterBx.Text <> "" Then
             Dim Onceaskreply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
+            Dim Answer As MsgBoxResult
             ' The filter goes last, after the output file, wrapped in \" like the executable path
             ' so it stays one argument inside /TR.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(Onceaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If promopt = vbYes Then : Process.Start(UserParams)
+            Answer = MsgBox(Onceaskreply, Approval, Title)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
 
@@ -222,26 +222,26 @@ Partial Public Class DumpCapUI
             Dim Dailyaskreply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            Dim Answer As MsgBoxResult
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
-            If promopt = vbYes Then : Process.Start(UserParams)
+            Answer = MsgBox(Dailyaskreply, Approval, Title)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
         If DailyRadio.Checked = True And FilterBx.Text <> "" Then
             Dim Dailyaskreply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            Dim Answer As MsgBoxResult
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If promopt = vbYes Then : Process.Start(UserParams)
+            Answer = MsgBox(Dailyaskreply, Approval, Title)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
 
@@ -304,13 +304,13 @@ Partial Public Class DumpCapUI
             Dim WeeklyAskReply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            Dim Answer As MsgBoxResult
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
-            If promopt = vbYes Then : Process.Start(UserParams)
+            Answer = MsgBox(WeeklyAskReply, Approval, Title)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
         If WeekRadio.Checked = True And FilterBx.Text <> "" Then
@@ -321,13 +321,13 @@ Partial Public Class DumpCapUI
             Dim WeeklyAskReply As String
             Dim Approval As MsgBoxStyle
             Dim Title As String
-            Dim promopt As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            Dim Answer As MsgBoxResult
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
-            promopt = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & TimeV & " /ST " & StartV & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If promopt = vbYes Then : Process.Start(UserParams)
+            Answer = MsgBox(WeeklyAskReply, Approval, Title)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
 

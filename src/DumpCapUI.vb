@@ -31,7 +31,7 @@ Partial Public Class DumpCapUI
         SchedTime.Value = Date.Now
 
         Dim DCLocSettingInfo() As String = Nothing
-        Dim Command As String
+        Dim IniFile As String
 
         If IO.File.Exists(AppDataVar & "\DumpCapUI\DumpCapUI.ini") Then
             DCLocSettingInfo = System.IO.File.ReadAllLines(AppDataVar & "\DumpCapUI\DumpCapUI.ini")
@@ -57,20 +57,20 @@ Partial Public Class DumpCapUI
 
         ' This runs on both branches, so the ini file is rewritten on every successful load.
         DCFileVar = DCLocLbl.Text.ToLower
-        Command = AppDataVar & "\DumpCapUI\DumpCapUI.ini"
+        IniFile = AppDataVar & "\DumpCapUI\DumpCapUI.ini"
 
         If System.IO.Directory.Exists(AppDataVar & "\DumpCapUI") Then
         Else
             System.IO.Directory.CreateDirectory(AppDataVar & "\DumpCapUI")
         End If
 
-        System.IO.File.WriteAllText(Command, DCPathVar & Environment.NewLine & DCFileVar)
+        System.IO.File.WriteAllText(IniFile, DCPathVar & Environment.NewLine & DCFileVar)
 
     End Sub
 
     Private Sub DCLocBtn_Click(sender As Object, e As System.EventArgs) Handles DCLocBtn.Click
 
-        Dim Command As String
+        Dim IniFile As String
 
         DCLocDialog.FileName = "dumpcap.exe"
         DCLocDialog.Filter = "exe files (*.exe)|*.exe"
@@ -85,14 +85,14 @@ Partial Public Class DumpCapUI
         End If
 
         DCFileVar = DCLocLbl.Text.ToLower
-        Command = AppDataVar & "\DumpCapUI\DumpCapUI.ini"
+        IniFile = AppDataVar & "\DumpCapUI\DumpCapUI.ini"
 
         If System.IO.Directory.Exists(AppDataVar & "\DumpCapUI") Then
         Else
             System.IO.Directory.CreateDirectory(AppDataVar & "\DumpCapUI")
         End If
 
-        System.IO.File.WriteAllText(Command, DCPathVar & Environment.NewLine & DCFileVar)
+        System.IO.File.WriteAllText(IniFile, DCPathVar & Environment.NewLine & DCFileVar)
 
     End Sub
 
