@@ -37,15 +37,15 @@ Partial Public Class DumpCapUI
 
         PktSizeVar = ""
         If PktSizeChk.Checked = True Then
-            PktSizeVar = " -s " & CStr(PktSizeBx.Value)
+            PktSizeVar = " -s " & PktSizeBx.Value
         Else : PktSizeVar = ""
         End If
 
         BuffVar = ""
         ' A buffer value of 1 is treated as the default and left off the command.
-        If CDbl(BuffBx.Value) = CDbl("1") Then
+        If BuffBx.Value = 1 Then
             BuffVar = ""
-        Else : BuffVar = " -B " & CStr(BuffBx.Value)
+        Else : BuffVar = " -B " & BuffBx.Value
         End If
 
         'CAP FILE Variable
@@ -67,77 +67,77 @@ Partial Public Class DumpCapUI
 
         RBuffFileVar = ""
         If RBuffFileChk.Checked = True Then
-            RBuffFileVar = " -b files:" & CStr(RBuffFileBx.Value)
+            RBuffFileVar = " -b files:" & RBuffFileBx.Value
         End If
 
         RBuffSizeVar = ""
         If RBuffSizeChk.Checked = True And RBuffSizeBx2.SelectedItem = "kilobyte(s)" Then
             ' The size is passed in kilobytes; for an unmatched unit the switch is left empty.
-            RBuffSizeVar = " -b filesize:" & CStr(RBuffSizeBx.Value)
+            RBuffSizeVar = " -b filesize:" & RBuffSizeBx.Value
         End If
         If RBuffSizeChk.Checked = True And RBuffSizeBx2.SelectedItem = "megabyte(s)" Then
             ' Megabytes times 1024, so 5 MB gives filesize:5120.
-            RBuffSizeVar = " -b filesize:" & CStr(RBuffSizeBx.Value * 1024)
+            RBuffSizeVar = " -b filesize:" & RBuffSizeBx.Value * 1024
         End If
         If RBuffSizeChk.Checked = True And RBuffSizeBx2.SelectedItem = "gigabyte(s)" Then
             ' Gigabytes times 1048576, so 2 GB gives filesize:2097152.
-            RBuffSizeVar = " -b filesize:" & CStr(RBuffSizeBx.Value * 1048576)
+            RBuffSizeVar = " -b filesize:" & RBuffSizeBx.Value * 1048576
         End If
 
         RBuffTimeVar = ""
         ' The duration is passed in seconds; for an unmatched unit the switch is left empty.
         If RBuffTimeChk.Checked = True And RBuffTimeBx2.SelectedItem = "second(s)" Then
-            RBuffTimeVar = " -b duration:" & CStr(RBuffTimeBx.Value)
+            RBuffTimeVar = " -b duration:" & RBuffTimeBx.Value
         End If
         If RBuffTimeChk.Checked = True And RBuffTimeBx2.SelectedItem = "minute(s)" Then
-            RBuffTimeVar = " -b duration:" & CStr(RBuffTimeBx.Value * 60)
+            RBuffTimeVar = " -b duration:" & RBuffTimeBx.Value * 60
         End If
         If RBuffTimeChk.Checked = True And RBuffTimeBx2.SelectedItem = "hour(s)" Then
             ' Hours times 3600, so 2 hours gives duration:7200.
-            RBuffTimeVar = " -b duration:" & CStr(RBuffTimeBx.Value * 3600)
+            RBuffTimeVar = " -b duration:" & RBuffTimeBx.Value * 3600
         End If
         If RBuffTimeChk.Checked = True And RBuffTimeBx2.SelectedItem = "day(s)" Then
             ' Days times 86400, so 1 day gives duration:86400.
-            RBuffTimeVar = " -b duration:" & CStr(RBuffTimeBx.Value * 86400)
+            RBuffTimeVar = " -b duration:" & RBuffTimeBx.Value * 86400
         End If
 
         'STOP CAPTURE Variables
 
         StopCapVar1 = ""
         If StopCapChk1.Checked = True Then
-            StopCapVar1 = " -c " & CStr(StopCapBx1.Value)
+            StopCapVar1 = " -c " & StopCapBx1.Value
         End If
 
         StopCapVar2 = ""
         If StopCapChk2.Checked = True Then
-            StopCapVar2 = " -a files:" & CStr(StopCapBx2.Value)
+            StopCapVar2 = " -a files:" & StopCapBx2.Value
         End If
 
         StopCapVar3 = ""
         ' Same kilobyte conversion as the ring-buffer size: 3 GB gives filesize:3145728.
         If StopCapChk3.Checked = True And StopCapSizeBx.SelectedItem = "kilobyte(s)" Then
-            StopCapVar3 = " -a filesize:" & CStr(StopCapBx3.Value)
+            StopCapVar3 = " -a filesize:" & StopCapBx3.Value
         End If
         If StopCapChk3.Checked = True And StopCapSizeBx.SelectedItem = "megabyte(s)" Then
-            StopCapVar3 = " -a filesize:" & CStr(StopCapBx3.Value * 1024)
+            StopCapVar3 = " -a filesize:" & StopCapBx3.Value * 1024
         End If
         If StopCapChk3.Checked = True And StopCapSizeBx.SelectedItem = "gigabyte(s)" Then
-            StopCapVar3 = " -a filesize:" & CStr(StopCapBx3.Value * 1048576)
+            StopCapVar3 = " -a filesize:" & StopCapBx3.Value * 1048576
         End If
 
         StopCapVar4 = ""
         ' Same seconds conversion as the ring-buffer duration: 30 minutes gives duration:1800.
         If StopCapChk4.Checked = True And StopCapTimeBx.SelectedItem = "second(s)" Then
-            StopCapVar4 = " -a duration:" & CStr(StopCapBx4.Value)
+            StopCapVar4 = " -a duration:" & StopCapBx4.Value
         End If
         If StopCapChk4.Checked = True And StopCapTimeBx.SelectedItem = "minute(s)" Then
-            StopCapVar4 = " -a duration:" & CStr(StopCapBx4.Value * 60)
+            StopCapVar4 = " -a duration:" & StopCapBx4.Value * 60
         End If
         If StopCapChk4.Checked = True And StopCapTimeBx.SelectedItem = "hour(s)" Then
-            StopCapVar4 = " -a duration:" & CStr(StopCapBx4.Value * 3600)
+            StopCapVar4 = " -a duration:" & StopCapBx4.Value * 3600
         End If
         If StopCapChk4.Checked = True And StopCapTimeBx.SelectedItem = "day(s)" Then
-            StopCapVar4 = " -a duration:" & CStr(StopCapBx4.Value * 86400)
+            StopCapVar4 = " -a duration:" & StopCapBx4.Value * 86400
         End If
 
         'FILTER
@@ -372,7 +372,7 @@ Partial Public Class DumpCapUI
 
         TabControl2.SelectedTab = TabPage4
         ' Each click resets the interval to 1 and drops any earlier value.
-        DailyNum.Value = CDec("1")
+        DailyNum.Value = 1
 
     End Sub
 
@@ -382,7 +382,7 @@ Partial Public Class DumpCapUI
         TabControl2.SelectedTab = TabPage5
         ' Each click resets the interval and clears all days, so days must be picked again or the
         ' task is refused.
-        WeekNum.Value = CDec("1")
+        WeekNum.Value = 1
         SunChk.Checked = False
         MonChk.Checked = False
         TueChk.Checked = False

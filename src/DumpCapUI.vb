@@ -167,7 +167,7 @@ Partial Public Class DumpCapUI
 
         BuffVar = ""
         ' A buffer value of 1 leaves -B out entirely.
-        If BuffBx.Value = "1" Then
+        If BuffBx.Value = 1 Then
             BuffVar = ""
         Else
             BuffVar = " -B " & BuffBx.Value
