@@ -183,7 +183,7 @@ Partial Public Class DumpCapUI
             Dim Answer As MsgBoxResult
             ' Chr(92) & Chr(34) writes \" around the executable path so the path keeps its quotes
             ' inside the /TR value; the dialog text must match the schtasks part of Arguments.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(Onceaskreply, Approval, Title)
@@ -191,7 +191,7 @@ Partial Public Class DumpCapUI
             ' counts every quote, \" too: the ^ before the /TR value's first quote keeps that one
             ' from counting, so the paths and the filter lie inside cmd's quotes, where & | < >
             ' stay text. cmd drops the ^; it and this cmd prefix alone differ from the dialog text.
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             ' The task is created only on Yes; No leaves nothing run.
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
@@ -203,11 +203,11 @@ Partial Public Class DumpCapUI
             Dim Answer As MsgBoxResult
             ' The filter goes last, after the output file, wrapped in \" like the executable path
             ' so it stays one argument inside /TR.
-            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            Onceaskreply = "schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(Onceaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -223,11 +223,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim Answer As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -236,11 +236,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim Answer As MsgBoxResult
-            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            Dailyaskreply = "schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(Dailyaskreply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -305,11 +305,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim Answer As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
@@ -322,11 +322,11 @@ Partial Public Class DumpCapUI
             Dim Approval As MsgBoxStyle
             Dim Title As String
             Dim Answer As MsgBoxResult
-            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            WeeklyAskReply = "schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR " & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             Approval = vbQuestion + vbYesNo
             Title = "Execute this command?"
             Answer = MsgBox(WeeklyAskReply, Approval, Title)
-            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & "" & DCFileVar & "" & Chr(92) & Chr(34) & "" & IntVar & "" & PromVar & "" & NGVar & "" & PktSizeVar & "" & BuffVar & "" & RBuffFileVar & "" & RBuffSizeVar & "" & RBuffTimeVar & "" & StopCapVar1 & "" & StopCapVar2 & "" & StopCapVar3 & "" & StopCapVar4 & "" & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
+            UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
             If Answer = vbYes Then : Process.Start(UserParams)
             End If
         End If
