@@ -38,14 +38,16 @@ Partial Public Class DumpCapUI
         PktSizeVar = ""
         If PktSizeChk.Checked = True Then
             PktSizeVar = " -s " & PktSizeBx.Value
-        Else : PktSizeVar = ""
+        Else
+            PktSizeVar = ""
         End If
 
         BuffVar = ""
         ' A buffer value of 1 is treated as the default and left off the command.
         If BuffBx.Value = 1 Then
             BuffVar = ""
-        Else : BuffVar = " -B " & BuffBx.Value
+        Else
+            BuffVar = " -B " & BuffBx.Value
         End If
 
         'CAP FILE Variable
@@ -56,7 +58,7 @@ Partial Public Class DumpCapUI
             FileVar = ""
             MsgBox("Click browse on capture tab to select capture file.", MsgBoxStyle.Exclamation)
             Exit Sub
-        Else : 
+        Else
             ' Within the quoted /TR value the path takes \" like the executable path, so the task
             ' gets it as one argument even with spaces.
             FileVar = " -w " & Chr(92) & Chr(34) & DirPath.Text & Chr(92) & Chr(34)
@@ -144,7 +146,7 @@ Partial Public Class DumpCapUI
         FilterVar = ""
         If FilterBx.Text = "" Then
             FilterVar = ""
-        Else : 
+        Else
             FilterVar = " -f " & Chr(34) & FilterBx.Text & Chr(34)
         End If
 
@@ -193,7 +195,8 @@ Partial Public Class DumpCapUI
             ' stay text. cmd drops the ^; it and this cmd prefix alone differ from the dialog text.
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
             ' The task is created only on Yes; No leaves nothing run.
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
         If OnceRadio.Checked = True And FilterBx.Text <> "" Then
@@ -208,7 +211,8 @@ Partial Public Class DumpCapUI
             Title = "Execute this command?"
             Answer = MsgBox(Onceaskreply, Approval, Title)
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Once /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
 
@@ -228,7 +232,8 @@ Partial Public Class DumpCapUI
             Title = "Execute this command?"
             Answer = MsgBox(Dailyaskreply, Approval, Title)
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
         If DailyRadio.Checked = True And FilterBx.Text <> "" Then
@@ -241,7 +246,8 @@ Partial Public Class DumpCapUI
             Title = "Execute this command?"
             Answer = MsgBox(Dailyaskreply, Approval, Title)
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Daily /MO " & NumVar & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
 
@@ -310,7 +316,8 @@ Partial Public Class DumpCapUI
             Title = "Execute this command?"
             Answer = MsgBox(WeeklyAskReply, Approval, Title)
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & Chr(34)
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
         If WeekRadio.Checked = True And FilterBx.Text <> "" Then
@@ -327,7 +334,8 @@ Partial Public Class DumpCapUI
             Title = "Execute this command?"
             Answer = MsgBox(WeeklyAskReply, Approval, Title)
             UserParams.Arguments = " /K echo off & schtasks /Create /SC Weekly /MO " & WeekVar & " /D " & Chr(34) & SchedDayVar & Chr(34) & " /SD " & StartDate & " /ST " & StartTime & " /TN cap-" & TaskBx.Text & " /TR ^" & Chr(34) & Chr(92) & Chr(34) & DCFileVar & Chr(92) & Chr(34) & IntVar & PromVar & NGVar & PktSizeVar & BuffVar & RBuffFileVar & RBuffSizeVar & RBuffTimeVar & StopCapVar1 & StopCapVar2 & StopCapVar3 & StopCapVar4 & FileVar & " -f " & Chr(92) & Chr(34) & FilterBx.Text & Chr(92) & Chr(34) & Chr(34)
-            If Answer = vbYes Then : Process.Start(UserParams)
+            If Answer = vbYes Then
+                Process.Start(UserParams)
             End If
         End If
 
