@@ -75,13 +75,13 @@ Partial Public Class DumpCapUI
             ' CONFIGURATION PAGE
 
             ' Set Promiscuous Mode (Line 2)
-            If (buffer(1).ToString = "False") Then
+            If (buffer(1) = "False") Then
                 ' Only the exact, case-sensitive strings "False" and "True" pass, which is what
                 ' SaveBtn_Click writes. A value such as "true" or "1" is rejected. Every early
                 ' Return below leaves the controls already set by earlier lines with their new
                 ' values, which is why the message says the layout was not fully loaded.
                 PromChk.Checked = CBool(buffer(1))
-            ElseIf (buffer(1).ToString = "True") Then
+            ElseIf (buffer(1) = "True") Then
                 PromChk.Checked = CBool(buffer(1))
             Else
                 MsgBox(message, style)
@@ -89,9 +89,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set pcap-ng (Line 3)
-            If (buffer(2).ToString = "False") Then
+            If (buffer(2) = "False") Then
                 NgChk.Checked = CBool(buffer(2))
-            ElseIf (buffer(2).ToString = "True") Then
+            ElseIf (buffer(2) = "True") Then
                 NgChk.Checked = CBool(buffer(2))
             Else
                 MsgBox(message, style)
@@ -99,9 +99,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set max packet size (Line 4)
-            If (buffer(3).ToString = "False") Then
+            If (buffer(3) = "False") Then
                 PktSizeChk.Checked = CBool(buffer(3))
-            ElseIf (buffer(3).ToString = "True") Then
+            ElseIf (buffer(3) = "True") Then
                 PktSizeChk.Checked = CBool(buffer(3))
             Else
                 MsgBox(message, style)
@@ -132,9 +132,9 @@ Partial Public Class DumpCapUI
             ' BASIC PAGE SECTION 1
 
             ' Set multi-file (Line 7)
-            If (buffer(6).ToString = "False") Then
+            If (buffer(6) = "False") Then
                 MFileChk.Checked = CBool(buffer(6))
-            ElseIf (buffer(6).ToString = "True") Then
+            ElseIf (buffer(6) = "True") Then
                 MFileChk.Checked = CBool(buffer(6))
             Else
                 MsgBox(message, style)
@@ -142,9 +142,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer files (Line 8)
-            If (buffer(7).ToString = "False") Then
+            If (buffer(7) = "False") Then
                 RBuffFileChk.Checked = CBool(buffer(7))
-            ElseIf (buffer(7).ToString = "True") Then
+            ElseIf (buffer(7) = "True") Then
                 RBuffFileChk.Checked = CBool(buffer(7))
             Else
                 MsgBox(message, style)
@@ -160,9 +160,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer size (Line 10)
-            If (buffer(9).ToString = "False") Then
+            If (buffer(9) = "False") Then
                 RBuffSizeChk.Checked = CBool(buffer(9))
-            ElseIf (buffer(9).ToString = "True") Then
+            ElseIf (buffer(9) = "True") Then
                 RBuffSizeChk.Checked = CBool(buffer(9))
             Else
                 MsgBox(message, style)
@@ -178,13 +178,13 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer size unit (Line 12)
-            If (buffer(11).ToString = "kilobyte(s)") Then
+            If (buffer(11) = "kilobyte(s)") Then
                 ' The unit must match one of these three strings exactly, including case and the
                 ' "(s)" suffix, or the load stops here.
                 RBuffSizeBx2.Text = buffer(11)
-            ElseIf (buffer(11).ToString = "megabyte(s)") Then
+            ElseIf (buffer(11) = "megabyte(s)") Then
                 RBuffSizeBx2.Text = buffer(11)
-            ElseIf (buffer(11).ToString = "gigabyte(s)") Then
+            ElseIf (buffer(11) = "gigabyte(s)") Then
                 RBuffSizeBx2.Text = buffer(11)
             Else
                 MsgBox(message, style)
@@ -192,9 +192,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer period switch (Line 13)
-            If (buffer(12).ToString = "False") Then
+            If (buffer(12) = "False") Then
                 RBuffTimeChk.Checked = CBool(buffer(12))
-            ElseIf (buffer(12).ToString = "True") Then
+            ElseIf (buffer(12) = "True") Then
                 RBuffTimeChk.Checked = CBool(buffer(12))
             Else
                 MsgBox(message, style)
@@ -210,15 +210,15 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set ring buffer period units (Line 15)
-            If (buffer(14).ToString = "second(s)") Then
+            If (buffer(14) = "second(s)") Then
                 ' The time unit accepts four exact strings: second(s), minute(s), hour(s) and
                 ' day(s).
                 RBuffTimeBx2.Text = buffer(14)
-            ElseIf (buffer(14).ToString = "minute(s)") Then
+            ElseIf (buffer(14) = "minute(s)") Then
                 RBuffTimeBx2.Text = buffer(14)
-            ElseIf (buffer(14).ToString = "hour(s)") Then
+            ElseIf (buffer(14) = "hour(s)") Then
                 RBuffTimeBx2.Text = buffer(14)
-            ElseIf (buffer(14).ToString = "day(s)") Then
+            ElseIf (buffer(14) = "day(s)") Then
                 RBuffTimeBx2.Text = buffer(14)
             Else
                 MsgBox(message, style)
@@ -226,9 +226,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture packet count switch (Line 16)
-            If (buffer(15).ToString = "False") Then
+            If (buffer(15) = "False") Then
                 StopCapChk1.Checked = CBool(buffer(15))
-            ElseIf (buffer(15).ToString = "True") Then
+            ElseIf (buffer(15) = "True") Then
                 StopCapChk1.Checked = CBool(buffer(15))
             Else
                 MsgBox(message, style)
@@ -244,9 +244,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture filesize count switch (Line 18)
-            If (buffer(17).ToString = "False") Then
+            If (buffer(17) = "False") Then
                 StopCapChk2.Checked = CBool(buffer(17))
-            ElseIf (buffer(17).ToString = "True") Then
+            ElseIf (buffer(17) = "True") Then
                 StopCapChk2.Checked = CBool(buffer(17))
             Else
                 MsgBox(message, style)
@@ -262,9 +262,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture time elapsed switch (Line 20)
-            If (buffer(19).ToString = "False") Then
+            If (buffer(19) = "False") Then
                 StopCapChk3.Checked = CBool(buffer(19))
-            ElseIf (buffer(19).ToString = "True") Then
+            ElseIf (buffer(19) = "True") Then
                 StopCapChk3.Checked = CBool(buffer(19))
             Else
                 MsgBox(message, style)
@@ -280,14 +280,14 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture filesize count units (Line 22)
-            If (buffer(21).ToString = "kilobyte(s)") Then
+            If (buffer(21) = "kilobyte(s)") Then
                 ' This unit line sits at index 21, after the time-elapsed value, not next to its
                 ' size value at index 18. That is the order SaveBtn_Click writes, so the two must
                 ' keep matching.
                 StopCapSizeBx.Text = buffer(21)
-            ElseIf (buffer(21).ToString = "megabyte(s)") Then
+            ElseIf (buffer(21) = "megabyte(s)") Then
                 StopCapSizeBx.Text = buffer(21)
-            ElseIf (buffer(21).ToString = "gigabyte(s)") Then
+            ElseIf (buffer(21) = "gigabyte(s)") Then
                 StopCapSizeBx.Text = buffer(21)
             Else
                 MsgBox(message, style)
@@ -295,9 +295,9 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture time elapsed switch (Line 23)
-            If (buffer(22).ToString = "False") Then
+            If (buffer(22) = "False") Then
                 StopCapChk4.Checked = CBool(buffer(22))
-            ElseIf (buffer(22).ToString = "True") Then
+            ElseIf (buffer(22) = "True") Then
                 StopCapChk4.Checked = CBool(buffer(22))
             Else
                 MsgBox(message, style)
@@ -313,13 +313,13 @@ Partial Public Class DumpCapUI
             End If
 
             ' Set capture time elapsed units (Line 25)
-            If (buffer(24).ToString = "second(s)") Then
+            If (buffer(24) = "second(s)") Then
                 StopCapTimeBx.Text = buffer(24)
-            ElseIf (buffer(24).ToString = "minute(s)") Then
+            ElseIf (buffer(24) = "minute(s)") Then
                 StopCapTimeBx.Text = buffer(24)
-            ElseIf (buffer(24).ToString = "hour(s)") Then
+            ElseIf (buffer(24) = "hour(s)") Then
                 StopCapTimeBx.Text = buffer(24)
-            ElseIf (buffer(24).ToString = "day(s)") Then
+            ElseIf (buffer(24) = "day(s)") Then
                 StopCapTimeBx.Text = buffer(24)
             Else
                 MsgBox(message, style)
