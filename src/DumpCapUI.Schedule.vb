@@ -341,7 +341,7 @@ Partial Public Class DumpCapUI
 
     End Sub
 
-    Private Sub MonthlyMonth_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyMonth.SelectedIndexChanged, MonthlyDay.SelectedIndexChanged
+    Private Sub MonthlyList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MonthlyMonth.SelectedIndexChanged, MonthlyDay.SelectedIndexChanged
 
         Dim List As CheckedListBox = sender
         ' While "<check all>" is checked, every item is checked; clearing it does not clear the
